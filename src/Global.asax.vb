@@ -1,0 +1,17 @@
+Imports System.Configuration
+Imports System.Web
+
+''' <summary>The application class of Global.asax.</summary>
+Public Class GlobalApplication
+    Inherits HttpApplication
+
+    ''' <summary>
+    ''' Stand-in for the larger program's sign-in: copies the signed-in account's settings from
+    ''' web.config's appSettings into the Session, under the keys the page reads.
+    ''' </summary>
+    Public Sub Session_Start(sender As Object, e As EventArgs)
+        For Each key As String In ConfigurationManager.AppSettings
+            Session(key) = ConfigurationManager.AppSettings(key)
+        Next
+    End Sub
+End Class
