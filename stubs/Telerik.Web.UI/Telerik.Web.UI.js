@@ -36,6 +36,7 @@ Type.registerNamespace("Telerik.Web.UI");
 
     T.RadTreeView = function (element) { T.RadTreeView.initializeBase(this, [element]); };
     T.RadTreeView.prototype = {
+        get_config: function () { return this._config; },
         set_config: function (config) { this._config = config; },
         initialize: function () {
             T.RadTreeView.callBaseMethod(this, "initialize");
@@ -103,7 +104,6 @@ Type.registerNamespace("Telerik.Web.UI");
 
     T.RadAjaxManager = function (element) { T.RadAjaxManager.initializeBase(this, [element]); };
     T.RadAjaxManager.prototype = {
-        set_config: function () { },
         ajaxRequestWithTarget: function (target, argument) { __doPostBack(target, argument); }
     };
     T.RadAjaxManager.registerClass("Telerik.Web.UI.RadAjaxManager", Sys.UI.Control);
