@@ -51,7 +51,12 @@ Public Class Site
         options.AddArguments("--headless", "--no-sandbox", "--disable-gpu", "--disable-background-networking", "--window-size=1000,900")
         Dim driver As New ChromeDriver(ChromeDriverService.CreateDefaultService("/usr/bin", "chromedriver"), options)
         driver.Navigate().GoToUrl(Url)
+        WaitFor(Function() CBool(driver.ExecuteScript("return $find('RadTreeView1') != null")))
         Return driver
+    End Function
+
+    Public Shared Function NodeText(browser As IWebDriver, value As String) As IWebElement
+        Return browser.FindElement(By.XPath($"//li[@data-value='{value}']/div/span[@class[contains(., 'rtIn')]]"))
     End Function
 
     ''' <summary>Waits up to 20 seconds for the condition, which may throw while the page reloads.</summary>
