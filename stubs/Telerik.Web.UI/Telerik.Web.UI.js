@@ -2,7 +2,7 @@
 // with only the members that the page script calls. It needs MicrosoftAjax.js and jQuery.
 Type.registerNamespace("Telerik.Web.UI");
 (function (T) {
-    $("<style>").text(".rtUL, .RadMenu ul { list-style: none; margin: 0; padding-left: 16px; } .rtPlus, .rtMinus, .rtSp { display: inline-block; width: 14px; cursor: pointer; }" +
+    $("<style>").text(".rtUL, .RadMenu ul { list-style: none; margin: 0; padding-left: 16px; } .rtPlus, .rtMinus, .rtSp { display: inline-block; width: 14px; vertical-align: top; cursor: pointer; }" +
         " .rtPlus:before { content: '+'; } .rtMinus:before { content: '-'; } .rtIn { cursor: default; padding: 0 3px; } .rtSelected { background: #d9e8f6; }" +
         " .RadMenu { background: #fff; border: 1px solid #b6b8be; padding: 3px 8px 3px 0; z-index: 1000; } .rmLink { color: #000; text-decoration: none; }").appendTo("head");
 
