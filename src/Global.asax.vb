@@ -1,7 +1,10 @@
 Imports System.Configuration
 Imports System.Web
 
-''' <summary>The application class of Global.asax.</summary>
+''' <summary>
+''' The application class of Global.asax. Its Session_Start is a stand-in for the larger program's
+''' sign-in, which is not rebuilt here.
+''' </summary>
 Public Class GlobalApplication
     Inherits HttpApplication
 

@@ -20,13 +20,13 @@ Public Class PasswordLists
 
     ''' <summary>The row's ID and the IDs of the rows above it, up to Passwords Home.</summary>
     Public Function PathTo(id As String) As List(Of String)
-        Dim path As New List(Of String)()
+        Dim ids As New List(Of String)()
         Dim row = Rows().FirstOrDefault(Function(r) r.@ID = id)
         Do While row IsNot Nothing
-            path.Add(row.@ID)
+            ids.Add(row.@ID)
             row = Rows().FirstOrDefault(Function(r) r.@ID = row.@ParentID)
         Loop
-        Return path
+        Return ids
     End Function
 
     ''' <summary>
