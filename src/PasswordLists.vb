@@ -13,6 +13,10 @@ Public Class PasswordLists
         Return document.Root.Elements()
     End Function
 
+    Private Function Find(id As String) As XElement
+        Return Rows().FirstOrDefault(Function(r) r.@ID = id)
+    End Function
+
     ''' <summary>Folders first, then Password Lists, each by name.</summary>
     Public Function ChildrenOf(parentID As String) As IEnumerable(Of XElement)
         Return From row In Rows() Where row.@ParentID = parentID Order By row.@Folder <> "True", row.@Name
@@ -21,10 +25,10 @@ Public Class PasswordLists
     ''' <summary>The row's ID and the IDs of the rows above it, up to Passwords Home.</summary>
     Public Function PathTo(id As String) As List(Of String)
         Dim ids As New List(Of String)()
-        Dim row = Rows().FirstOrDefault(Function(r) r.@ID = id)
+        Dim row = Find(id)
         Do While row IsNot Nothing
             ids.Add(row.@ID)
-            row = Rows().FirstOrDefault(Function(r) r.@ID = row.@ParentID)
+            row = Find(row.@ParentID)
         Loop
         Return ids
     End Function
@@ -34,7 +38,7 @@ Public Class PasswordLists
     ''' or that is the source or one of its descendants, is refused.
     ''' </summary>
     Public Function Move(sourceID As String, destinationID As String) As Boolean
-        Dim source = Rows().FirstOrDefault(Function(r) r.@ID = sourceID)
+        Dim source = Find(sourceID)
         Dim destinationPath = PathTo(destinationID)
         If source Is Nothing OrElse destinationPath.Contains(sourceID) OrElse (destinationPath.Count = 0 AndAlso destinationID <> "0") Then Return False
         source.@ParentID = destinationID
