@@ -21,7 +21,7 @@ http {
     scgi_temp_path $run/nginx/scgi;
     server {
         listen 127.0.0.1:$port;
-        root $site;
+        root "$site";
         location / {
             include /etc/nginx/fastcgi_params;
             fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;

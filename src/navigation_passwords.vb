@@ -50,7 +50,7 @@ Public Class navigation_passwords
     Protected CtrlPressed As TextBox
     Protected ShowFavoritePasswordLists As TextBox
 
-    ''' <summary>Mono's Control has no ValidateRequestMode, which the page class sets.</summary>
+    ''' <summary>Mono's Control has no ValidateRequestMode, which the page class sets; web.config keeps validation off instead.</summary>
     Public Shadows Property ValidateRequestMode As ValidateRequestMode
 
     Private data As PasswordLists

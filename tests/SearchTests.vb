@@ -21,7 +21,7 @@ Public Class SearchTests
 
     <Fact>
     Public Sub SearchButtonWithNoMatchLeavesPasswordsHomeAlone()
-        client.PostBack("", "", New Dictionary(Of String, String) From {{"RadComboBox1", "no such list"}, {"SearchButton.x", "4"}, {"SearchButton.y", "4"}})
+        client.PostBack("", "", New Dictionary(Of String, String) From {{"RadComboBox1", "<no such list>"}, {"SearchButton.x", "4"}, {"SearchButton.y", "4"}})
         Assert.Equal({"Passwords Home"}, client.Nodes())
     End Sub
 

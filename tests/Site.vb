@@ -4,11 +4,11 @@ Imports System.Net.Sockets
 Imports OpenQA.Selenium
 Imports OpenQA.Selenium.Chrome
 
-''' <summary>The site served by host.sh from a copy of site/, so the shipped data file never changes.</summary>
+''' <summary>The site served by host.sh from a copy of site/ in a folder whose name has a space, so the shipped data file never changes.</summary>
 Public Class Site
     Implements IDisposable
 
-    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & " site")
     Public ReadOnly Url As String
     Private ReadOnly host As Process
 
@@ -17,13 +17,13 @@ Public Class Site
         Do Until File.Exists(Path.Combine(repo, "host.sh"))
             repo = Path.GetDirectoryName(repo.TrimEnd("/"c))
         Loop
-        Process.Start("cp", $"-r {repo}/site {Folder}").WaitForExit()
+        Process.Start("cp", $"-r {repo}/site ""{Folder}""").WaitForExit()
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
         listener.Stop()
         Url = $"http://127.0.0.1:{port}/navigation/passwords.aspx"
-        host = Process.Start(New ProcessStartInfo("bash", $"{repo}/host.sh {Folder} {port} --until-stdin-closes") With {
+        host = Process.Start(New ProcessStartInfo("bash", $"{repo}/host.sh ""{Folder}"" {port} --until-stdin-closes") With {
             .UseShellExecute = False, .RedirectStandardInput = True})
         For attempt As Integer = 1 To 120
             Try
