@@ -37,8 +37,7 @@ Namespace ASP
             ' are loaded only on the first construction.
             If Not __initialized Then
                 __stringResource = Me.ReadStringResource()
-                Dim dependencies As String() = New String() {"~/navigation/passwords.aspx", "~/navigation/passwords.aspx.vb"}
-                __fileDependencies = GetWrappedFileDependencies(dependencies)
+                __fileDependencies = GetWrappedFileDependencies(New String() {"~/navigation/passwords.aspx", "~/navigation/passwords.aspx.vb"})
                 ' The flag is set last. If reading the resource or the dependencies throws, the
                 ' flag stays False and the next instance tries again.
                 __initialized = True
@@ -882,7 +881,7 @@ Namespace ASP
             ' RadComboBox1 turns that into a partial update.
             textBox.AutoPostBack = True
             textBox.Height = New WebControls.Unit(24.0, WebControls.UnitType.Pixel)
-            textBox.TabIndex = CShort(0)
+            textBox.TabIndex = 0
             ' EmptyMessage is placeholder text only. It is not the value of the box.
             textBox.EmptyMessage = "Search Password Lists or Folders ..."
             DirectCast(textBox, IAttributeAccessor).SetAttribute("style", "margin-top: 10px; margin-left: 10px; margin-bottom: 10px;")
@@ -993,9 +992,8 @@ Namespace ASP
             DirectCast(button, IAttributeAccessor).SetAttribute("onmouseover", "$('#TogglePasswordListsIcon').attr('src', '/images/white-expandcollapse-16.png');")
             DirectCast(button, IAttributeAccessor).SetAttribute("onmouseout", "$('#TogglePasswordListsIcon').attr('src', '/images/black-expandcollapse-16.png');")
             DirectCast(button, IAttributeAccessor).SetAttribute("style", "position: absolute; top: 14px;")
-            Dim icon As HtmlControls.HtmlImage = __BuildControlTogglePasswordListsIcon()
             Dim parser As IParserAccessor = button
-            parser.AddParsedSubObject(icon)
+            parser.AddParsedSubObject(__BuildControlTogglePasswordListsIcon())
             Me.__PageInspector_SetTraceData(New Object() {button, Nothing, 32797, 626, False})
             Return button
         End Function
@@ -1056,9 +1054,8 @@ Namespace ASP
             DirectCast(button, IAttributeAccessor).SetAttribute("onmouseover", "$('#ToggleFavoritesIcon').attr('src', '/images/white-favorite-16.png');")
             DirectCast(button, IAttributeAccessor).SetAttribute("onmouseout", "$('#ToggleFavoritesIcon').attr('src', '/images/black-favorite-16.png');")
             DirectCast(button, IAttributeAccessor).SetAttribute("style", "position: absolute; top: 14px; margin-left: 26px;")
-            Dim icon As HtmlControls.HtmlImage = __BuildControlToggleFavoritesIcon()
             Dim parser As IParserAccessor = button
-            parser.AddParsedSubObject(icon)
+            parser.AddParsedSubObject(__BuildControlToggleFavoritesIcon())
             Me.__PageInspector_SetTraceData(New Object() {button, Nothing, 33724, 624, False})
             Return button
         End Function
@@ -1130,8 +1127,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control72() As RadTreeNodeBinding
             ' This binding is empty and carries no field mappings.
-            Dim binding As New RadTreeNodeBinding()
-            Return binding
+            Return New RadTreeNodeBinding()
         End Function
 
         <DebuggerNonUserCode()>
